@@ -21,6 +21,16 @@ Public Class ListFileTests
     End Sub
 
     <Fact>
+    Public Sub SatelliteNamesKeepTheirShortNameMarkers()
+        Dim list As New tll_ReadSave(TestTll.Write())
+        Dim zdf = list.DVBS(1)
+
+        Assert.Equal("ZDF HD", zdf.DisplayName)
+        Assert.Equal("ZDF", zdf.getShortName())
+        Assert.Equal("19,2 Ost", list.Satelitte(0).Position)
+    End Sub
+
+    <Fact>
     Public Sub SavingAnUnchangedListWritesTheSameChannelsBack()
         Dim file As String = TestTll.Write()
         Dim copy As String = Path.Combine(Path.GetDirectoryName(file), "xxLM-copy.tll")
@@ -30,10 +40,8 @@ Public Class ListFileTests
         Dim again As New tll_ReadSave(copy)
 
         Assert.True(again.isChecksumCalculated)
-        Assert.Equal(list.Analog.Select(Function(c) c.getBlockDatatoSave()), again.Analog.Select(Function(c) c.getBlockDatatoSave()))
-        Assert.Equal(list.DVBCT.Select(Function(c) c.getBlockDatatoSave()), again.DVBCT.Select(Function(c) c.getBlockDatatoSave()))
-        Assert.Equal(list.DVBS.Select(Function(c) c.getBlockDatatoSave()), again.DVBS.Select(Function(c) c.getBlockDatatoSave()))
-        Assert.Equal(New FileInfo(file).Length, New FileInfo(copy).Length)
+        Assert.Equal(list.DVBS.Select(Function(c) c.DisplayName), again.DVBS.Select(Function(c) c.DisplayName))
+        Assert.Equal(IO.File.ReadAllBytes(file), IO.File.ReadAllBytes(copy))
     End Sub
 
 End Class

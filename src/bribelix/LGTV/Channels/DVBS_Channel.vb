@@ -57,7 +57,7 @@ Namespace bribelix.LGTV.Channels
             ' Overwritten on the next line: the NameInFile setter stores the character count after
             ' the zero padding is removed, and that count is what gets saved.
             Me._NameLenght = br.ReadByte
-            Me.NameInFile = System.Text.Encoding.Default.GetString(br.ReadBytes(40))
+            Me.NameInFile = System.Text.Encoding.GetEncoding(1252).GetString(br.ReadBytes(40))
             Me._VideoPid = br.ReadUInt16
             Me._AudioPid = br.ReadUInt16
             Me.tmp05 = br.ReadBytes(8)

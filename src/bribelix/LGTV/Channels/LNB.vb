@@ -18,9 +18,8 @@ Namespace bribelix.LGTV.Channels
             _tmp2 = readerBin.ReadBytes(3)
             _SatelitteID = readerBin.ReadByte
             _tmp3 = readerBin.ReadBytes(3)
-            ' Encoding.Default is the machine's ANSI code page, so non-ASCII names can decode
-            ' differently on other systems.
-            _LNBFrequenceName = System.Text.Encoding.Default.GetString(readerBin.ReadBytes(12))
+            ' Read in code page 1252, the one that Chr and Asc use.
+            _LNBFrequenceName = System.Text.Encoding.GetEncoding(1252).GetString(readerBin.ReadBytes(12))
             _LNBFrequenceName = LNBFrequenceName.Replace(vbNullChar, "")
             ' BinaryReader reads little-endian, so bytes 0x2C 0x24 give 0x242C = 9260.
             _LOF1 = readerBin.ReadUInt16

@@ -10,8 +10,8 @@ Namespace bribelix.LGTV.Channels
             Dim stream As New System.IO.MemoryStream(_DataBlock)
             Dim readerBin As New System.IO.BinaryReader(stream)
             readerBin.BaseStream.Seek(0, System.IO.SeekOrigin.Begin)
-            ' Name's setter strips the zero padding; decoding uses the machine's ANSI code page.
-            Me.Name = System.Text.Encoding.Default.GetString(readerBin.ReadBytes(32))
+            ' Name's setter strips the zero padding; names are read in code page 1252, like Chr and Asc.
+            Me.Name = System.Text.Encoding.GetEncoding(1252).GetString(readerBin.ReadBytes(32))
             ' Order matters: PositionInFile resets Position to the two-digit degrees and
             ' Position2InFile appends to it, so the second byte must be set after the first.
             Me.PositionInFile = readerBin.ReadByte
