@@ -1734,9 +1734,7 @@ Public Class frmMain
                 Me.rtbChannelInfo.SelectedText = String.Format(vbNewLine & "Byte 24-25 = [{0}] LOF 2", If(chnl_LNB Is Nothing, "", chnl_LNB.LOF2.ToString))
         End Select
 
-        fntCutRect.Dispose()
-        fntBlack.Dispose()
-        fntLineBlack.Dispose()
+        ' The text box keeps drawing its text with these fonts, so they stay undisposed.
 
     End Sub
 
@@ -1757,7 +1755,6 @@ Public Class frmMain
             Me.rtbChannelInfo.SelectionColor = Color.Black
             Me.rtbChannelInfo.SelectedText = String.Format("{0}    Name={1}{2}Position={3}", sl.getBlockData.TrimEnd, sl.Name, Space(20 - sl.Name.Length), sl.Position) & vbNewLine
         Next
-        fntCutRect.Dispose()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -1790,7 +1787,6 @@ Public Class frmMain
             Me.rtbChannelInfo.SelectionColor = Color.Black
             Me.rtbChannelInfo.SelectedText = sl.getBlockData.TrimEnd & vbNewLine
         Next
-        fntCutRect.Dispose()
     End Sub
 
     Private Sub chkHelp_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkHelp.CheckedChanged
