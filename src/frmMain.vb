@@ -223,6 +223,9 @@ Public Class frmMain
 
         If prtDlg.ShowDialog = Windows.Forms.DialogResult.OK Then
             prtDlg.Dispose()
+            ' Mono's print dialog leaves a printing controller on the document, which would send the
+            ' preview to the printer. Cleared, the preview draws the pages itself.
+            Me.prtDoc.PrintController = Nothing
 
             ' Clearing prtStarted makes the next PrintPage call reinitialise the column layout,
             ' the header, the row counter and the page counter.

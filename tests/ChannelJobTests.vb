@@ -5,7 +5,7 @@ Imports welraDex.bribelix.LGTV
 Public Class ChannelJobTests
 
     Private Shared Function Rows(main As frmMain) As String()
-        Return main.lvwChannels.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text & " " & i.SubItems(2).Text).ToArray()
+        Return Ui.Rows(main, 1, 2)
     End Function
 
     <Fact>

@@ -3,7 +3,7 @@ Imports welraDex.bribelix.LGTV
 Public Class DialogTests
 
     Private Shared Function Rows(main As frmMain) As String()
-        Return main.lvwChannels.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text & " " & i.SubItems(2).Text & " " & i.SubItems(4).Text & i.SubItems(5).Text).ToArray()
+        Return Ui.Rows(main, 1, 2, 4, 5)
     End Function
 
     ''' <summary>Edits the selected rows of main through the dialog that Edit opens.</summary>
@@ -24,7 +24,7 @@ Public Class DialogTests
                            d.chkFavB.Checked = True
                            d.butSave.PerformClick()
                        End Sub)
-            Assert.Equal({"2 ZDF A", "3 WDR Ja", "5 Das Erste B"}, Rows(main))
+            Assert.Equal({"2 ZDF A ", "3 WDR  Ja", "5 Das Erste B "}, Rows(main))
         End Using
     End Sub
 
@@ -42,7 +42,7 @@ Public Class DialogTests
                            d.chkSkip.Checked = True
                            d.butSave.PerformClick()
                        End Sub)
-            Assert.Equal("2 ARTE HD Ja", Rows(main)(1))
+            Assert.Equal("2 ARTE HD  Ja", Rows(main)(1))
             Assert.Equal("", main.lvwChannels.Items(1).SubItems(6).Text)
         End Using
     End Sub
@@ -72,7 +72,7 @@ Public Class DialogTests
                            d.nudNr.Value = 9
                            d.butSave.PerformClick()
                        End Sub)
-            Assert.Equal({"1 Das Erste A", "2 ZDF HD ", "4 RAI 1 ", "9 ORF1 eins Ja"}, Rows(main))
+            Assert.Equal({"1 Das Erste A ", "2 ZDF HD  ", "4 RAI 1  ", "9 ORF1 eins  Ja"}, Rows(main))
             Assert.Equal("eins", main.lvwChannels.Items(3).SubItems(3).Text)
         End Using
     End Sub
@@ -92,7 +92,7 @@ Public Class DialogTests
                            d.chkLock.CheckState = CheckState.Checked
                            d.butSave.PerformClick()
                        End Sub)
-            Assert.Equal({"1 ARD C", "2 ZDF AC", "3 WDR CJa"}, Rows(main))
+            Assert.Equal({"1 ARD C ", "2 ZDF AC ", "3 WDR C Ja"}, Rows(main))
             Assert.True(main.mytll_ReadSave.Analog.Take(3).All(Function(c) c.get_strLock() = "Ja"))
         End Using
     End Sub

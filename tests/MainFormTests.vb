@@ -4,7 +4,7 @@ Imports System.IO
 Public Class MainFormTests
 
     Private Shared Function Names(main As frmMain) As String()
-        Return main.lvwChannels.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(2).Text).ToArray()
+        Return Ui.Rows(main, 2)
     End Function
 
     <Fact>

@@ -18,6 +18,11 @@ Friend Module Ui
         Return main
     End Function
 
+    ''' <summary>The rows of the list, each as the given columns joined by spaces.</summary>
+    Friend Function Rows(main As frmMain, ParamArray columns() As Integer) As String()
+        Return main.lvwChannels.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join(" ", columns.Select(Function(c) i.SubItems(c).Text))).ToArray()
+    End Function
+
     ''' <summary>
     ''' Runs action and answers the modal windows that it opens: a message box is closed and its text
     ''' returned; any other window is passed to handle, if given, and then closed.
