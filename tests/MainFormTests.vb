@@ -15,6 +15,8 @@ Public Class MainFormTests
             Assert.Equal("keine Kanalliste geladen", main.tslblLoadedFile.Text)
             Assert.Empty(main.lvwChannels.Items)
             Assert.False(main.tsmiSave.Enabled)
+            main.tsmiExit.PerformClick()
+            Assert.True(main.IsDisposed)
         End Using
     End Sub
 
@@ -33,6 +35,21 @@ Public Class MainFormTests
             Assert.Empty(main.lvwChannels.Items)
             Assert.Equal("Analog", main.optAnalog.Text)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AStoredChecksumThatDoesNotMatchShowsRedUntilSaved()
+        Dim file = TestTll.Write()
+        Dim offset = New welraDex.bribelix.LGTV.tll_ReadSave(file).ChecksumOffset
+        Dim bytes = IO.File.ReadAllBytes(file)
+        bytes(offset) = CByte(bytes(offset) Xor &HFF)
+        IO.File.WriteAllBytes(file, bytes)
+        Using main = Ui.Start(file)
+            Assert.Equal(Color.Red, main.tslblChecksum.BackColor)
+            main.tsmiSave.PerformClick()
+            Assert.Equal(Color.Green, main.tslblChecksum.BackColor)
+        End Using
+        Assert.True(New welraDex.bribelix.LGTV.tll_ReadSave(file).isChecksumCalculated)
     End Sub
 
     <Fact>
