@@ -7,6 +7,9 @@ Public Class HelpTests
             main.chkHelp.Checked = True
             Assert.False(main.scMain.Panel2Collapsed)
             main.lvwChannels.Items(1).Selected = True
+            Using shot As New System.Drawing.Bitmap(400, 300)
+                main.rtbChannelInfo.DrawToBitmap(shot, New System.Drawing.Rectangle(0, 0, 400, 300))
+            End Using
             Assert.Contains("= [28002] Channel Service ID", main.rtbChannelInfo.Text)
             Assert.Contains("[ASTRA 19.2E] Satelliten Name", main.rtbChannelInfo.Text)
             Assert.Contains("[9750] LOF 1", main.rtbChannelInfo.Text)
