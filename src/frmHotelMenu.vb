@@ -95,7 +95,8 @@ Public Class frmHotelMenu
 
     Private Sub butSave_Click(sender As System.Object, e As System.EventArgs) Handles butSave.Click
         trs.HotelModeOperation = If(chkHotelModeOperation.Checked, 1, 0)
-        trs.PowerOnStatus = CType(DirectCast(cmbPowerOnStatus.SelectedItem, bribelix.ComboItem).Data, bribelix.LGTV.Menu.Hotel.ePowerOnStatus)
+        ' A combo left without a selection by load keeps the stored value.
+        If cmbPowerOnStatus.SelectedItem IsNot Nothing Then trs.PowerOnStatus = CType(DirectCast(cmbPowerOnStatus.SelectedItem, bribelix.ComboItem).Data, bribelix.LGTV.Menu.Hotel.ePowerOnStatus)
         trs.SetupMenuDisplay = If(chkSetupMenuDisplay.Checked, 1, 0)
         trs.ProgramChange = If(chkProgramChange.Checked, 1, 0)
         trs.InputSourceChange = If(chkInputSourceChange.Checked, 1, 0)
@@ -104,8 +105,9 @@ Public Class frmHotelMenu
         trs.LGIROperatation = If(chkLGIROperation.Checked, 1, 0)
         trs.LocalKeyOperation = If(chkLocalKeyOperation.Checked, 0, 1)
         trs.MaxVolume = Convert.ToByte(nudMaxVolume.Value)
-        trs.DTVChannelUpdate = CType(DirectCast(cmbDTVChannelUpdate.SelectedItem, bribelix.ComboItem).Data, bribelix.LGTV.Menu.Hotel.eDTVChannelUpdate)
+        If cmbDTVChannelUpdate.SelectedItem IsNot Nothing Then trs.DTVChannelUpdate = CType(DirectCast(cmbDTVChannelUpdate.SelectedItem, bribelix.ComboItem).Data, bribelix.LGTV.Menu.Hotel.eDTVChannelUpdate)
         trs.PowerOnDefault = If(chkPowerOnDefault.Checked, 1, 0)
+        If cmbInputSource.SelectedItem IsNot Nothing Then trs.InputSource = CType(DirectCast(cmbInputSource.SelectedItem, bribelix.ComboItem).Data, bribelix.LGTV.Menu.Hotel.eIOnputSource)
         If chkVolume.Checked Then
             trs.Volume = Convert.ToByte(nudVolume.Value)
         Else
@@ -115,6 +117,8 @@ Public Class frmHotelMenu
         End If
         trs.AVSetting = If(chkAVSetting.Checked, 1, 0)
         trs.RadioVideoBlank = If(chkRadioVideoBlank.Checked, 1, 0)
+        trs.StartPrNo = Convert.ToByte(nudStartPrNo.Value)
+        trs.NoOfPr = Convert.ToByte(nudNoOfPr.Value)
         trs.RadioNameDisplay = If(chkRadioNameDisplay.Checked, 1, 0)
         ' The PIN box limits the code to 0 through 9999.
         trs.HotelModeCode = Convert.ToInt32(nudHotelModePin.Value)

@@ -108,7 +108,7 @@ Public Class frmMain
                 Dim fn As String = Path.GetFileName(fi)
                 ' Files picked in the dialog are checked by name prefix instead of extension, and
                 ' this check is case-sensitive.
-                If fn.Substring(0, 4) = "xxLM" Then
+                If Strings.Left(fn, 4) = "xxLM" Then
                     CurrentFile = openFileDialog1.FileName
                     openFileDialog1.Dispose()
                     mytll_ReadSave = Nothing

@@ -32,6 +32,7 @@ Public Class ChannelJobTests
             main.tsmiDeleteChannel.PerformClick()
             Assert.Equal({"1 Das Erste", "2 ZDF HD", "4 RAI 1"}, Rows(main))
             Assert.Equal("DVB-S (5)", main.optDVBS.Text)
+            Assert.Equal(1, main.mytll_ReadSave.getChannelCount(tll_ReadSave.ChannelType.DVBS, False, True))
 
             main.chkDVBS_Deleted.Checked = True
             Assert.Equal({"3 ORF1"}, Rows(main))
@@ -100,6 +101,9 @@ Public Class ChannelJobTests
             main.optTV.Checked = True
             Assert.Equal({"1 Das Erste", "2 ZDF HD", "3 ORF1", "4 RAI 1"}, Rows(main))
         End Using
+        Dim noSatellites As New tll_ReadSave(TestTll.Write(satellites:=False))
+        noSatellites.reNumberChannels(False, tll_ReadSave.ChannelType.DVBS)
+        Assert.Equal(0, noSatellites.getDVBSChannelCount())
     End Sub
 
 End Class

@@ -111,14 +111,23 @@ Public Class DialogTests
                           d.nudMaxVolume.Value = 60
                           d.nudHotelModePin.Value = 42
                           Assert.Equal("00", d.lblHotelModePin.Text)
+                          d.cmbInputSource.SelectedIndex = 2
+                          d.nudStartPrNo.Value = 3
+                          d.nudNoOfPr.Value = 20
                           d.butSave.PerformClick()
                       End Sub)
+            main.mytll_ReadSave.HotelMenu.PowerOnStatus = CType(7, Menu.Hotel.ePowerOnStatus)
+            Ui.Answer(Sub() main.tsmiHotelMenü.PerformClick(), Sub(f) DirectCast(f, frmHotelMenu).butSave.PerformClick())
             main.tsmiSave.PerformClick()
         End Using
         Dim hotel = New tll_ReadSave(file).HotelMenu
         Assert.Equal(0, hotel.HotelModeOperation)
         Assert.Equal(60, hotel.MaxVolume)
         Assert.Equal(42, hotel.HotelModeCode)
+        Assert.Equal(Menu.Hotel.eIOnputSource.HDMI2, hotel.InputSource)
+        Assert.Equal(7, CInt(hotel.PowerOnStatus))
+        Assert.Equal(3, hotel.StartPrNo)
+        Assert.Equal(20, hotel.NoOfPr)
     End Sub
 
 End Class

@@ -49,6 +49,8 @@ Public Class HelpTests
             main.txtBitFilter.Text = "00000100"
             Ui.Run(main, "txtBitFilter_LostFocus", main, EventArgs.Empty)
             Assert.Equal({"Das Erste"}, Ui.Rows(main, 2))
+            Ui.Run(main.txtBitFilter, "OnKeyPress", New KeyPressEventArgs("1"c))
+            Assert.Equal("00000100", main.txtBitFilter.Text)
         End Using
     End Sub
 

@@ -42,6 +42,10 @@ Public Class ListFileTests
         Assert.True(again.isChecksumCalculated)
         Assert.Equal(list.DVBS.Select(Function(c) c.DisplayName), again.DVBS.Select(Function(c) c.DisplayName))
         Assert.Equal(IO.File.ReadAllBytes(file), IO.File.ReadAllBytes(copy))
+
+        list.DVBS(4).Number = &H8001US
+        list.SaveToFile(copy)
+        Assert.Equal(&H8001US, New tll_ReadSave(copy).DVBS.Single(Function(c) c.DisplayName = "Bayern 3").Number)
     End Sub
 
 End Class

@@ -78,16 +78,16 @@ Friend Module TestTll
     ''' <summary>
     ''' Writes the list to a new file named xxLM-test.tll in a new folder and returns its path.
     ''' duplicate gives the second satellite TV channel the number of the first; more adds that
-    ''' many analog TV channels.
+    ''' many analog TV channels; satellites False leaves out the satellite channels.
     ''' </summary>
-    Friend Function Write(Optional duplicate As Boolean = False, Optional more As Integer = 0) As String
+    Friend Function Write(Optional duplicate As Boolean = False, Optional more As Integer = 0, Optional satellites As Boolean = True) As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(folder)
         Dim file As String = Path.Combine(folder, "xxLM-test.tll")
         Dim an = {Analog(1, "ARD"), Analog(2, "ZDF", fav:=1), Analog(3, "WDR", skipLock:=2), Analog(1, "Radio Eins", radio:=True)}.Concat(Enumerable.Range(1, more).Select(Function(i) Analog(10 + i, "Sender " & i))).ToArray()
         Dim ct = {DVBCT(1, "Das Erste HD", fav:=3), DVBCT(2, "arte", skipLock:=1), DVBCT(3, "KiKA"), DVBCT(1, "Bayern 3", radio:=True)}
         Dim ds = {DVBS(1, "Das Erste", 1, fav:=4), DVBS(If(duplicate, 1, 2), Chr(134) & "ZDF" & Chr(135) & " HD", 1), DVBS(3, "ORF1", 2, skipLock:=2),
-                  DVBS(4, "RAI 1", 3), DVBS(1, "Bayern 3", 2, radio:=True), DVBS(2, "NDR 2", 2, radio:=True)}
+                  DVBS(4, "RAI 1", 3), DVBS(1, "Bayern 3", 2, radio:=True), DVBS(2, "NDR 2", 2, radio:=True)}.Where(Function(c) satellites).ToArray()
         Dim k As Integer = ds.Length
 
         Using ms As New MemoryStream, w As New BinaryWriter(ms)
@@ -108,7 +108,7 @@ Friend Module TestTll
 
             Dim block As New MemoryStream
             Using b As New BinaryWriter(block)
-                b.Write(New Byte(5) {}) : b.Write(CUShort(k - 1)) : b.Write(CUShort(k - 1)) : b.Write(CUShort(k))
+                b.Write(New Byte(5) {}) : b.Write(CUShort((k - 1) And &HFFFF)) : b.Write(CUShort((k - 1) And &HFFFF)) : b.Write(CUShort(k))
                 b.Write(New Byte(939) {})
                 For i As Integer = 0 To k - 1
                     b.Write(CUShort(If(i = 0, &HFFFF, i - 1))) : b.Write(CUShort(If(i = k - 1, &HFFFF, i + 1)))

@@ -114,10 +114,13 @@ Public Class Print
             g.DrawLine(pgF, leftMargin, CurrentYPosition, maxX, CurrentYPosition)
             ' Leaves a two-unit gap under the rule before the next row.
             CurrentYPosition += 2
-            pagefont.Dispose()
-            font.Dispose()
-            pgF.Dispose()
         End If
+        pagefont.Dispose()
+        font.Dispose()
+        pgF.Dispose()
+        left.Dispose()
+        cent.Dispose()
+        right.Dispose()
     End Function
 
     ''' <summary>

@@ -612,7 +612,7 @@ Public Class tll_ReadSave
                 Next
             Case Type = ChannelType.DVBS
                 For i = 0 To DVBS.Count - 1
-                    If DVBS(i).isInvisibleChannel = isInvisible AndAlso DVBS(i).isRadio = isRadio AndAlso Not DVBS(i).isDeadChannel AndAlso Not DVBS(i).isInvisibleChannel Then Total += 1
+                    If DVBS(i).isInvisibleChannel = isInvisible AndAlso DVBS(i).isRadio = isRadio AndAlso Not DVBS(i).isDeadChannel Then Total += 1
                 Next
         End Select
         Return Total
@@ -723,11 +723,6 @@ Public Class tll_ReadSave
     End Sub
 
     Public Function checkNumberDuppletten() As String
-        ' An empty satellite list returns no report at all, including for analog and cable
-        ' channels.
-        If DVBS_AbsolutEmpty Then
-            Return String.Empty
-        End If
         Dim NewNumber As Integer
         Dim NewNumberForPIP As Integer
 
@@ -779,8 +774,8 @@ Public Class tll_ReadSave
         Next
 
         ' Only positions 0 to DVBS_ReadInIndex are checked, which assumes the live channels lead
-        ' the list.
-        For i8 As Integer = 0 To DVBS_ReadInIndex - 1
+        ' the list. An empty satellite list is not checked.
+        For i8 As Integer = 0 To If(DVBS_AbsolutEmpty, -1, DVBS_ReadInIndex - 1)
             NewNumber = If(DVBS(i8).isRadio, DVBS(i8).Number Or &H4000UI, DVBS(i8).Number)
             For i9 As Integer = i8 + 1 To DVBS_ReadInIndex
                 NewNumberForPIP = If(DVBS(i9).isRadio, DVBS(i9).Number Or &H4000UI, DVBS(i9).Number)
@@ -831,7 +826,7 @@ Public Class tll_ReadSave
                     End If
                 Next
             Case ct = ChannelType.DVBS
-                For i = 0 To DVBS_ReadInIndex
+                For i = 0 To Math.Min(DVBS_ReadInIndex, DVBS.Count - 1)
                     If DVBS(i).isRadio = isRadio Then
                         DVBS(i).Number = Number
                         Number += 1
@@ -904,7 +899,7 @@ Public Class tll_ReadSave
             ' (1,FFFF,2,0).
             If i = 0 Then
                 Writer.Write(Convert.ToUInt16(65535))
-                Writer.Write(Convert.ToUInt16(i + 1))
+                Writer.Write(Convert.ToUInt16(If(i = Maxchannel, 65535, i + 1)))
             Else
                 Writer.Write(Convert.ToUInt16(i - 1))
                 If i = Maxchannel Then

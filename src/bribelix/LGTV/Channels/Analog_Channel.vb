@@ -129,7 +129,7 @@ Namespace bribelix.LGTV.Channels
             _NonASCII2 = br.ReadBytes(1)
             _NameInFile2 = Encoding.Unicode.GetString(Encoding.Convert(iso, uni, br.ReadBytes(39)))
             If _NonASCII2(0) > 31 Then
-                _NameInFile2 = Encoding.Unicode.GetString(Encoding.Convert(iso, uni, _NonASCII)) & _NameInFile2
+                _NameInFile2 = Encoding.Unicode.GetString(Encoding.Convert(iso, uni, _NonASCII2)) & _NameInFile2
             End If
 
             tmp15 = br.ReadBytes(12)

@@ -132,7 +132,7 @@ Namespace bribelix.LGTV.Channels
 
             _NonASCII2 = br.ReadBytes(1)
             Me._NameInFile2 = Encoding.Unicode.GetString(Encoding.Convert(iso, uni, br.ReadBytes(39)))
-            If _NonASCII2(0) > &H1F Then Me._NameInFile2 = Encoding.Unicode.GetString(Encoding.Convert(iso, uni, _NonASCII)) & Me._NameInFile2
+            If _NonASCII2(0) > &H1F Then Me._NameInFile2 = Encoding.Unicode.GetString(Encoding.Convert(iso, uni, _NonASCII2)) & Me._NameInFile2
 
             tmp15 = br.ReadBytes(2)
             Me._AudioPid2 = br.ReadUInt16
@@ -620,12 +620,12 @@ Namespace bribelix.LGTV.Channels
                 .SubItems(5).Text = Me.strSkip
                 .SubItems(6).Text = Me.strLock
 
-                .SubItems(7).Text = Me.ServiceID_SID.ToString
+                .SubItems(7).Text = Me.ServiceID_SID.ToString("x4")
 
-                .SubItems(8).Text = Me.VideoPid.ToString
-                .SubItems(9).Text = Me.AudioPid.ToString
+                .SubItems(8).Text = Me.VideoPid.ToString("x4")
+                .SubItems(9).Text = Me.AudioPid.ToString("x4")
 
-                .SubItems(10).Text = Me.TransportStreamID_TSID.ToString
+                .SubItems(10).Text = Me.TransportStreamID_TSID.ToString("x4")
                 Select Case Me.OriginalNetworkID_ONID
                     Case 1
                         .SubItems(11).Text = "Société Européenne des Satellites"
@@ -634,7 +634,7 @@ Namespace bribelix.LGTV.Channels
                     Case 61441
                         .SubItems(11).Text = "Deutsche Telekom"
                     Case Else
-                        .SubItems(11).Text = Me.OriginalNetworkID_ONID.ToString
+                        .SubItems(11).Text = Me.OriginalNetworkID_ONID.ToString("x4")
                 End Select
 
                 _FrequencyAnzeige = Me.Frequency
