@@ -338,9 +338,9 @@ Public Class frmMain
                         ColData(0) = .Number.ToString
                         ColData(1) = .DisplayName
                         ColData(2) = .getShortName
-                        ColData(3) = .get_strFavoriten()
-                        ColData(4) = .get_strSkip()
-                        ColData(5) = .get_strLock()
+                        ColData(3) = .strFavoriten
+                        ColData(4) = .strSkip
+                        ColData(5) = .strLock
                     End With
 
                 Case TypeOf prtData Is bribelix.LGTV.Channels.DVBS_Channel

@@ -93,7 +93,7 @@ Public Class DialogTests
                            d.butSave.PerformClick()
                        End Sub)
             Assert.Equal({"1 ARD C ", "2 ZDF AC ", "3 WDR C Ja"}, Rows(main))
-            Assert.True(main.mytll_ReadSave.Analog.Take(3).All(Function(c) c.get_strLock() = "Ja"))
+            Assert.True(main.mytll_ReadSave.Analog.Take(3).All(Function(c) c.strLock = "Ja"))
         End Using
     End Sub
 

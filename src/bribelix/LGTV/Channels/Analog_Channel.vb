@@ -452,9 +452,9 @@ Namespace bribelix.LGTV.Channels
             lvwitm.SubItems.Add(Number.ToString)
             lvwitm.SubItems.Add(DisplayName)
             lvwitm.SubItems.Add(getShortName)
-            lvwitm.SubItems.Add(get_strFavoriten())
-            lvwitm.SubItems.Add(get_strSkip())
-            lvwitm.SubItems.Add(get_strLock())
+            lvwitm.SubItems.Add(strFavoriten)
+            lvwitm.SubItems.Add(strSkip)
+            lvwitm.SubItems.Add(strLock)
             lvwitm.SubItems.Add(" ")
             lvwitm.SubItems.Add(" ")
             lvwitm.SubItems.Add(" ")
@@ -472,7 +472,7 @@ Namespace bribelix.LGTV.Channels
             _FrequencyAnzeige = Frequency / 20
             lvwitm.SubItems.Add(_FrequencyAnzeige.ToString("0.00 MHz"))
             lvwitm.SubItems.Add(" ")
-            lvwitm.SubItems.Add(get_strNotView())
+            lvwitm.SubItems.Add(strNotView)
             ' The row carries its channel so edits on a selected row reach this object.
             lvwitm.Tag = Me
 
@@ -494,9 +494,9 @@ Namespace bribelix.LGTV.Channels
             lvw.SubItems(1).Text = Number.ToString
             lvw.SubItems(2).Text = DisplayName
             lvw.SubItems(3).Text = getShortName()
-            lvw.SubItems(4).Text = get_strFavoriten()
-            lvw.SubItems(5).Text = get_strSkip()
-            lvw.SubItems(6).Text = get_strLock()
+            lvw.SubItems(4).Text = strFavoriten
+            lvw.SubItems(5).Text = strSkip
+            lvw.SubItems(6).Text = strLock
             lvw.SubItems(7).Text = ""
             lvw.SubItems(8).Text = ""
             lvw.SubItems(9).Text = ""
@@ -511,26 +511,34 @@ Namespace bribelix.LGTV.Channels
             _FrequencyAnzeige = Frequency / 20
             lvw.SubItems(12).Text = _FrequencyAnzeige.ToString("0.00 MHz")
             lvw.SubItems(13).Text = ""
-            lvw.SubItems(14).Text = get_strNotView()
+            lvw.SubItems(14).Text = strNotView
             Return
 
         End Sub
 
-        Public Function get_strFavoriten() As String
-            Return If((FavByte And ChannelFavoriten.A) = ChannelFavoriten.A, "A", "") & If((FavByte And ChannelFavoriten.B) = ChannelFavoriten.B, "B", "") & If((FavByte And ChannelFavoriten.C) = ChannelFavoriten.C, "C", "") & If((FavByte And ChannelFavoriten.D) = ChannelFavoriten.D, "D", "")
-        End Function
+        Public ReadOnly Property strFavoriten() As String
+            Get
+                Return If((FavByte And ChannelFavoriten.A) = ChannelFavoriten.A, "A", "") & If((FavByte And ChannelFavoriten.B) = ChannelFavoriten.B, "B", "") & If((FavByte And ChannelFavoriten.C) = ChannelFavoriten.C, "C", "") & If((FavByte And ChannelFavoriten.D) = ChannelFavoriten.D, "D", "")
+            End Get
+        End Property
 
-        Public Function get_strSkip() As String
-            Return If((SkeepLockByte And ChannelSkipLockMode.Skip) = ChannelSkipLockMode.Skip, My.Resources.strYes, "")
-        End Function
+        Public ReadOnly Property strSkip() As String
+            Get
+                Return If((SkeepLockByte And ChannelSkipLockMode.Skip) = ChannelSkipLockMode.Skip, My.Resources.strYes, "")
+            End Get
+        End Property
 
-        Public Function get_strLock() As String
-            Return If((SkeepLockByte And ChannelSkipLockMode.Lock) = ChannelSkipLockMode.Lock, My.Resources.strYes, "")
-        End Function
+        Public ReadOnly Property strLock() As String
+            Get
+                Return If((SkeepLockByte And ChannelSkipLockMode.Lock) = ChannelSkipLockMode.Lock, My.Resources.strYes, "")
+            End Get
+        End Property
 
-        Public Function get_strNotView() As String
-            Return If((SkeepLockByte And ChannelSkipLockMode.NotView) = ChannelSkipLockMode.NotView, My.Resources.strYes, "")
-        End Function
+        Public ReadOnly Property strNotView() As String
+            Get
+                Return If((SkeepLockByte And ChannelSkipLockMode.NotView) = ChannelSkipLockMode.NotView, My.Resources.strYes, "")
+            End Get
+        End Property
 
         Public Function getShortName() As String
             Return _NameInFile
