@@ -13,7 +13,7 @@ Public Class frmChannelMultiEdit
     ''' DirectCast below throw InvalidCastException.
     ''' </summary>
     Friend Channel() As Object
-    Private Sub frmDVBCTEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmChannelMultiEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' True means every channel compared so far agrees on that flag. Once it is False it stays
         ' False, so the matching box stays Indeterminate for the rest of the loop.

@@ -6,7 +6,7 @@ Public Class frmDVBSEdit
 
 #Region "Events"
 
-  Private Sub frmDVBCTEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+  Private Sub frmDVBSEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
     ' Number must lie between 0 and 16382, the range of nudNr, or setting Value throws.
     Me.nudNr.Value = Me.Channel.Number

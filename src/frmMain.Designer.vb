@@ -102,8 +102,8 @@ Partial Class frmMain
         Me.optNoFilter = New System.Windows.Forms.RadioButton()
         Me.optBitFilter = New System.Windows.Forms.RadioButton()
         Me.optByteFilter = New System.Windows.Forms.RadioButton()
-        Me.Button3 = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.butShowLNB = New System.Windows.Forms.Button()
+        Me.butShowTransponder = New System.Windows.Forms.Button()
         Me.butShowSatelitte = New System.Windows.Forms.Button()
         Me.txtBitFilter = New welraDex.bribelix.ETextBox()
         Me.Label6 = New System.Windows.Forms.Label()
@@ -619,8 +619,8 @@ Partial Class frmMain
         Me.gbDVBSFilter.Controls.Add(Me.optNoFilter)
         Me.gbDVBSFilter.Controls.Add(Me.optBitFilter)
         Me.gbDVBSFilter.Controls.Add(Me.optByteFilter)
-        Me.gbDVBSFilter.Controls.Add(Me.Button3)
-        Me.gbDVBSFilter.Controls.Add(Me.Button2)
+        Me.gbDVBSFilter.Controls.Add(Me.butShowLNB)
+        Me.gbDVBSFilter.Controls.Add(Me.butShowTransponder)
         Me.gbDVBSFilter.Controls.Add(Me.butShowSatelitte)
         Me.gbDVBSFilter.Controls.Add(Me.txtBitFilter)
         Me.gbDVBSFilter.Controls.Add(Me.Label6)
@@ -652,17 +652,17 @@ Partial Class frmMain
         Me.optByteFilter.Name = "optByteFilter"
         Me.optByteFilter.UseVisualStyleBackColor = True
         '
-        'Button3
+        'butShowLNB
         '
-        resources.ApplyResources(Me.Button3, "Button3")
-        Me.Button3.Name = "Button3"
-        Me.Button3.UseVisualStyleBackColor = True
+        resources.ApplyResources(Me.butShowLNB, "butShowLNB")
+        Me.butShowLNB.Name = "butShowLNB"
+        Me.butShowLNB.UseVisualStyleBackColor = True
         '
-        'Button2
+        'butShowTransponder
         '
-        resources.ApplyResources(Me.Button2, "Button2")
-        Me.Button2.Name = "Button2"
-        Me.Button2.UseVisualStyleBackColor = True
+        resources.ApplyResources(Me.butShowTransponder, "butShowTransponder")
+        Me.butShowTransponder.Name = "butShowTransponder"
+        Me.butShowTransponder.UseVisualStyleBackColor = True
         '
         'butShowSatelitte
         '
@@ -822,8 +822,8 @@ Partial Class frmMain
     Friend WithEvents txtBitFilter As welraDex.bribelix.ETextBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents butShowSatelitte As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents butShowTransponder As System.Windows.Forms.Button
+    Friend WithEvents butShowLNB As System.Windows.Forms.Button
     Friend WithEvents optByteFilter As System.Windows.Forms.RadioButton
     Friend WithEvents optBitFilter As System.Windows.Forms.RadioButton
     Friend WithEvents optNoFilter As System.Windows.Forms.RadioButton

@@ -39,7 +39,7 @@ Public Class frmMain
     ''' <summary>
     ''' Laden des Formulars
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' überschrift ersetzen
         Me.Text &= "  Version: " & My.Application.Info.Version.ToString & "r"
 
@@ -1760,7 +1760,7 @@ Public Class frmMain
         Next
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub butShowTransponder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butShowTransponder.Click
         ' Only one transponder window exists at a time. Opening it again disposes the old one and
         ' shows a new one owned by this form.
         If frmTransponderEncoding Is Nothing Then
@@ -1773,7 +1773,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub butShowLNB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butShowLNB.Click
         If Me.mytll_ReadSave Is Nothing Then Exit Sub
 
         Dim fntCutRect As New System.Drawing.Font("Consolas", 7.0!, FontStyle.Bold)
@@ -1846,10 +1846,6 @@ Public Class frmMain
 #End Region
 
     Private Sub StatusStrip1_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles StatusStrip1.ItemClicked
-
-    End Sub
-
-    Private Sub txtSearchBox_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearchBox.KeyUp, txtSearchBox.KeyUp
 
     End Sub
 End Class

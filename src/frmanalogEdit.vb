@@ -34,15 +34,11 @@ Public Class frmanalogEdit
     End Sub
 
 
-    Private Sub butSave_Click(sender As Object, e As EventArgs)
-
-    End Sub
-
     Private Sub txtName_TextChanged(sender As Object, e As EventArgs) Handles txtName.TextChanged
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles butSave.Click
+    Private Sub butSave_Click(sender As Object, e As EventArgs) Handles butSave.Click
 
         ' nudNr stops at 16382, which is within UInt16.
         Channel.Number = Convert.ToUInt16(nudNr.Value)

@@ -16,7 +16,7 @@ Public Class HelpTests
 
             main.butShowSatelitte.PerformClick()
             Assert.Contains("Name=HOTBIRD 13E", main.rtbChannelInfo.Text)
-            main.Button3.PerformClick()
+            main.butShowLNB.PerformClick()
             Assert.Equal(2, main.rtbChannelInfo.Lines.Count(Function(l) l.StartsWith("01 00")))
 
             main.chkHelp.Checked = False
@@ -58,7 +58,7 @@ Public Class HelpTests
     Public Sub TheTransponderWindowListsAndSortsTransponders()
         Using main = Ui.Start(TestTll.Write())
             main.chkHelp.Checked = True
-            main.Button2.PerformClick()
+            main.butShowTransponder.PerformClick()
             Dim window = Application.OpenForms.OfType(Of frmTransponderEncoding)().Single()
             Dim first = window.tvTransponder.Nodes(0)
             Assert.Equal(3, window.tvTransponder.Nodes.Count)
