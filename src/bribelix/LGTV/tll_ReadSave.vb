@@ -201,11 +201,10 @@ Public Class tll_ReadSave
                 DVBCT_TotalBlockSize = BinReader.ReadUInt32
                 DVBCT_ChannelCount = BinReader.ReadUInt32
                 'Read the first 4 Bytes from the DVBCT_Channel Block
-                If DVBCT_TotalBlockSize = DVBCT_ChannelCount * Analog_ChannelLenght + 4 Then
+                If DVBCT_TotalBlockSize = DVBCT_ChannelCount * DVBCT_ChannelLenght + 4 Then
 
                     'Read DVBCT_Channels
                     For I = 0 To DVBCT_ChannelCount - 1
-                        ' The size check above uses Analog_ChannelLenght; both lengths are 192.
                         _DVBCT.Add(New DVBCT_Channel(BinReader.ReadBytes(DVBCT_ChannelLenght)))
                     Next
 
@@ -213,7 +212,7 @@ Public Class tll_ReadSave
                     BinReader.BaseStream.Seek(Satelitte_DataBlockOffset, SeekOrigin.Current)
 
                     ' Runs 0 To 29, so it reads 30 satellite entries (1320 bytes).
-                    For I1 = 0 To Hotel_Lenght
+                    For I1 = 0 To 29
                         _Satelitte.Add(New Satelitte(BinReader.ReadBytes(Satelitte_Lenght)))
                     Next
 
@@ -320,12 +319,12 @@ Public Class tll_ReadSave
                     calculateNewChecksum(Data)
 
                     'Sort Channel
-                    sortChannel(bribelix.LGTV.tll_ReadSave.ChannelType.DVBS)
+                    sortChannel(ChannelType.DVBS)
 
                 Else
                     MsgBox("DVBCT_TotalBlockSize " & DVBCT_TotalBlockSize.ToString & _
                                 "DVBCT_ChannelCount " & DVBCT_ChannelCount.ToString & _
-                                "DVBCTTotalBlockSizeCalculated " & DVBCT_ChannelCount * Analog_ChannelLenght + 4)
+                                "DVBCTTotalBlockSizeCalculated " & DVBCT_ChannelCount * DVBCT_ChannelLenght + 4)
                     'Close Files
                     BinReader.Close()
                     FS.Close()
@@ -375,7 +374,7 @@ Public Class tll_ReadSave
 
         ' The 4-byte unknown-block size plus the 35677 bytes before the hotel menu.
         Dim Data1() As Byte = BinReader.ReadBytes(35681)
-        BinReader.BaseStream.Seek(29, SeekOrigin.Current)
+        BinReader.BaseStream.Seek(Hotel_Lenght, SeekOrigin.Current)
         ' The rest of the unknown block after the 29 hotel bytes.
         Dim Data2() As Byte = BinReader.ReadBytes(DVBCT_ChannelDataBlockOffset)
         BinReader.BaseStream.Seek(DVBCT_TotalBlockSize + 4, SeekOrigin.Current)
@@ -388,7 +387,7 @@ Public Class tll_ReadSave
         BinReader.BaseStream.Seek(4, SeekOrigin.Current)
         ' These 6 bytes precede the read-in index. The three UInt16 fields after them are skipped
         ' and written from the properties.
-        Dim ReadInIndex() As Byte = BinReader.ReadBytes(6)
+        Dim ReadInIndex() As Byte = BinReader.ReadBytes(DVB_ReadIN_IndexOffset)
         BinReader.BaseStream.Seek(6, SeekOrigin.Current)
         Dim Data4() As Byte = BinReader.ReadBytes(DVBS_ChaosTabelleOffset)
 
@@ -724,79 +723,78 @@ Public Class tll_ReadSave
 
     Public Function checkNumberDuppletten() As String
         Dim NewNumber As Integer
-        Dim NewNumberForPIP As Integer
+        Dim OtherNumber As Integer
 
-        Dim Die As String = String.Empty
-        Dim Die2 As String = String.Empty
-        Dim Die3 As String = String.Empty
-        Dim Die4 As String = String.Empty
+        Dim AnalogReport As String = String.Empty
+        Dim DVBCTReport As String = String.Empty
+        Dim DVBSReport As String = String.Empty
 
-        For i8 As Integer = 0 To DVBCT.Count - 2
+        For i As Integer = 0 To DVBCT.Count - 2
             ' OR with 0x4000 keeps a radio and a TV channel with the same number from counting as
             ' duplicates.
-            NewNumber = If(DVBCT(i8).isRadio, DVBCT(i8).Number Or &H4000UI, DVBCT(i8).Number)
-            For i9 As Integer = i8 + 1 To DVBCT.Count - 1
-                NewNumberForPIP = If(DVBCT(i9).isRadio, DVBCT(i9).Number Or &H4000UI, DVBCT(i9).Number)
-                If NewNumberForPIP = NewNumber Then
-                    If Die3 = String.Empty Then Die3 = My.Resources.str3 & vbNewLine & vbNewLine
-                    If Die3.Length > 200 Then
+            NewNumber = If(DVBCT(i).isRadio, DVBCT(i).Number Or &H4000UI, DVBCT(i).Number)
+            For j As Integer = i + 1 To DVBCT.Count - 1
+                OtherNumber = If(DVBCT(j).isRadio, DVBCT(j).Number Or &H4000UI, DVBCT(j).Number)
+                If OtherNumber = NewNumber Then
+                    If DVBCTReport = String.Empty Then DVBCTReport = My.Resources.str3 & vbNewLine & vbNewLine
+                    If DVBCTReport.Length > 200 Then
                         Exit For
                     End If
-                    Die3 &= String.Format("{0}: ""{1}"" und ""{2}""", NewNumber.ToString("0000"), DVBCT(i8).DisplayName, DVBCT(i9).DisplayName) & vbNewLine
+                    DVBCTReport &= String.Format("{0}: ""{1}"" und ""{2}""", NewNumber.ToString("0000"), DVBCT(i).DisplayName, DVBCT(j).DisplayName) & vbNewLine
                     ' Only the first partner of each channel is reported. Each section stops
                     ' growing past 200 characters and then ends with str5.
                     Exit For
                 End If
             Next
-            If Die3.Length > 200 Then
-                Die3 &= My.Resources.str5 & vbNewLine
+            If DVBCTReport.Length > 200 Then
+                DVBCTReport &= My.Resources.str5 & vbNewLine
                 Exit For
             End If
         Next
 
-        For i8 As Integer = 0 To Analog.Count - 2
-            NewNumber = If(Analog(i8).isRadio, Analog(i8).Number Or &H4000UI, Analog(i8).Number)
-            For i9 As Integer = i8 + 1 To Analog.Count - 1
-                NewNumberForPIP = If(Analog(i9).isRadio, Analog(i9).Number Or &H4000UI, Analog(i9).Number)
-                If NewNumberForPIP = NewNumber Then
-                    If Die2 = String.Empty Then Die2 = My.Resources.str2 & vbNewLine & vbNewLine
-                    If Die2.Length > 200 Then
+        For i As Integer = 0 To Analog.Count - 2
+            NewNumber = If(Analog(i).isRadio, Analog(i).Number Or &H4000UI, Analog(i).Number)
+            For j As Integer = i + 1 To Analog.Count - 1
+                OtherNumber = If(Analog(j).isRadio, Analog(j).Number Or &H4000UI, Analog(j).Number)
+                If OtherNumber = NewNumber Then
+                    If AnalogReport = String.Empty Then AnalogReport = My.Resources.str2 & vbNewLine & vbNewLine
+                    If AnalogReport.Length > 200 Then
                         Exit For
                     End If
-                    Die2 &= String.Format("{0}: ""{1}"" und ""{2}""", NewNumber.ToString("0000"), Analog(i8).DisplayName, Analog(i9).DisplayName) & vbNewLine
+                    AnalogReport &= String.Format("{0}: ""{1}"" und ""{2}""", NewNumber.ToString("0000"), Analog(i).DisplayName, Analog(j).DisplayName) & vbNewLine
                     Exit For
                 End If
             Next
-            If Die2.Length > 200 Then
-                Die2 &= My.Resources.str5 & vbNewLine
+            If AnalogReport.Length > 200 Then
+                AnalogReport &= My.Resources.str5 & vbNewLine
                 Exit For
             End If
         Next
 
         ' Only positions 0 to DVBS_ReadInIndex are checked, which assumes the live channels lead
         ' the list. An empty satellite list is not checked.
-        For i8 As Integer = 0 To If(DVBS_AbsolutEmpty, -1, DVBS_ReadInIndex - 1)
-            NewNumber = If(DVBS(i8).isRadio, DVBS(i8).Number Or &H4000UI, DVBS(i8).Number)
-            For i9 As Integer = i8 + 1 To DVBS_ReadInIndex
-                NewNumberForPIP = If(DVBS(i9).isRadio, DVBS(i9).Number Or &H4000UI, DVBS(i9).Number)
-                If NewNumberForPIP = NewNumber Then
-                    If Die4 = String.Empty Then Die4 = My.Resources.str1 & vbNewLine & vbNewLine
-                    If Die4.Length > 200 Then
+        For i As Integer = 0 To If(DVBS_AbsolutEmpty, -1, DVBS_ReadInIndex - 1)
+            NewNumber = If(DVBS(i).isRadio, DVBS(i).Number Or &H4000UI, DVBS(i).Number)
+            For j As Integer = i + 1 To DVBS_ReadInIndex
+                OtherNumber = If(DVBS(j).isRadio, DVBS(j).Number Or &H4000UI, DVBS(j).Number)
+                If OtherNumber = NewNumber Then
+                    If DVBSReport = String.Empty Then DVBSReport = My.Resources.str1 & vbNewLine & vbNewLine
+                    If DVBSReport.Length > 200 Then
                         Exit For
                     End If
-                    Die4 &= String.Format("{0}: ""{1}"" und ""{2}""", NewNumber.ToString("0000"), DVBS(i8).DisplayName, DVBS(i9).DisplayName) & vbNewLine
+                    DVBSReport &= String.Format("{0}: ""{1}"" und ""{2}""", NewNumber.ToString("0000"), DVBS(i).DisplayName, DVBS(j).DisplayName) & vbNewLine
                     Exit For
                 End If
             Next
-            If Die4.Length > 200 Then
-                Die4 &= My.Resources.str5 & vbNewLine
+            If DVBSReport.Length > 200 Then
+                DVBSReport &= My.Resources.str5 & vbNewLine
                 Exit For
             End If
         Next
 
-        checkNumberDuppletten = Die2
-        If checkNumberDuppletten <> String.Empty Then checkNumberDuppletten &= vbNewLine & Die3 Else checkNumberDuppletten &= Die3
-        If checkNumberDuppletten <> String.Empty Then checkNumberDuppletten &= vbNewLine & Die4 Else checkNumberDuppletten &= Die4
+        checkNumberDuppletten = AnalogReport
+        If checkNumberDuppletten <> String.Empty Then checkNumberDuppletten &= vbNewLine & DVBCTReport Else checkNumberDuppletten &= DVBCTReport
+        If checkNumberDuppletten <> String.Empty Then checkNumberDuppletten &= vbNewLine & DVBSReport Else checkNumberDuppletten &= DVBSReport
         If checkNumberDuppletten <> String.Empty Then checkNumberDuppletten &= vbNewLine & My.Resources.str4
     End Function
 
