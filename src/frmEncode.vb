@@ -26,12 +26,12 @@ Public Class frmEncode
     ''' this form.
     ''' </summary>
     Friend Sub nudByteOffset_ValueChanged(sender As Object, e As EventArgs) Handles nudByteChannelOffset.ValueChanged, nudByteTransponderOffset.ValueChanged, nudByteSatOffset.ValueChanged, nudByteLNBOffset.ValueChanged
-        Dim channelClone = CType(Owner, frmMain).currentChannel
+        Dim currentChannel = CType(Owner, frmMain).currentChannel
 
         ' Only the first matching TypeOf case runs. If the current channel is neither type, or is
         ' Nothing, no branch runs and every field keeps its previous text.
         Select Case True
-            Case TypeOf channelClone Is DVBCT_Channel
+            Case TypeOf currentChannel Is DVBCT_Channel
                 ' Only satellite channels have transponder, satellite and LNB records. These
                 ' groups are disabled here, but they keep whatever text they last showed.
                 gpTransponder.Enabled = False
@@ -42,7 +42,7 @@ Public Class frmEncode
                 ' Raises the designer limit of 184 so the last bytes of the 192-byte block can be
                 ' selected.
                 nudByteChannelOffset.Maximum = 191
-                Dim channel = CType(channelClone, DVBCT_Channel)
+                Dim channel = CType(currentChannel, DVBCT_Channel)
                 ' Each width clamps the offset separately so its read stays inside the record. The
                 ' clamps assume the block holds at least 192 bytes. With offset BE, the Byte is
                 ' read at BE, Int16 at BE, Int32 at BC and Int64 at B8.
@@ -91,7 +91,7 @@ Public Class frmEncode
                 offset = CInt(Math.Min(188, nudByteChannelOffset.Value))
                 lblToBinary.Text = "To Bin   Offset: " & offset.ToString("X2")
 
-            Case TypeOf channelClone Is DVBS_Channel
+            Case TypeOf currentChannel Is DVBS_Channel
                 gpTransponder.Enabled = True
                 gbSat.Enabled = True
                 gbLNB.Enabled = True
@@ -101,7 +101,7 @@ Public Class frmEncode
                 ' 71 and raise ValueChanged, so this handler re-enters once and finishes before
                 ' the rest of this branch runs with the clamped value.
                 nudByteChannelOffset.Maximum = 71
-                Dim channel = CType(channelClone, DVBS_Channel)
+                Dim channel = CType(currentChannel, DVBS_Channel)
                 ' Same layout as the cable/terrestrial branch, but for a 72-byte block. The Int16,
                 ' Int32 and Int64 clamps are 70, 68 and 64.
                 txt1ByteDec.Text = If(channel.DataBlock(CInt(Math.Min(71, nudByteChannelOffset.Value))) <= 127,

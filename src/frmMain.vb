@@ -1215,7 +1215,7 @@ Public Class frmMain
 
         Select Case True
 
-            Case TypeOf Me.lvwChannels.SelectedItems(0).Tag Is bribelix.LGTV.Channels.Analog_Channel OrElse TypeOf Me.lvwChannels.SelectedItems(0).Tag Is bribelix.LGTV.Channels.Analog_Channel
+            Case TypeOf Me.lvwChannels.SelectedItems(0).Tag Is bribelix.LGTV.Channels.Analog_Channel
                 chnl_anlo = Me.lvwChannels.SelectedItems(0).Tag
                 orgScala = Nothing
 
@@ -1796,7 +1796,7 @@ Public Class frmMain
         ' The help pane collapses when help is off. The extended help box is always cleared, and
         ' clearing it closes the encode window through its handler.
         Me.scMain.Panel2Collapsed = Not Me.chkHelp.Checked
-        Me.chkHelpExtendet.Checked = If(Me.chkHelp.Checked, False, False)
+        Me.chkHelpExtendet.Checked = False
         Me.chkHelpExtendet.Visible = Me.chkHelp.Checked
         Me.gbDVBSFilter.Visible = Me.chkHelp.Checked
         If Me.chkHelp.Checked AndAlso Me.lvwChannels.SelectedItems.Count > 0 Then Me.PrintDebugData()

@@ -10,7 +10,7 @@ Public Class frmTransponderEncoding
         nudSearchpatternSize_ValueChanged(nudSearchpatternSize, Nothing)
     End Sub
 
-    Private Sub TransponderEncoding_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTransponderEncoding_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The form must be shown with frmMain as its Owner, or this cast fails.
         mytll_ReadSave = CType(Owner, frmMain).mytll_ReadSave
 

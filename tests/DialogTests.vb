@@ -124,7 +124,7 @@ Public Class DialogTests
         Assert.Equal(0, hotel.HotelModeOperation)
         Assert.Equal(60, hotel.MaxVolume)
         Assert.Equal(42, hotel.HotelModeCode)
-        Assert.Equal(Menu.Hotel.eIOnputSource.HDMI2, hotel.InputSource)
+        Assert.Equal(Menu.Hotel.eInputSource.HDMI2, hotel.InputSource)
         Assert.Equal(7, CInt(hotel.PowerOnStatus))
         Assert.Equal(3, hotel.StartPrNo)
         Assert.Equal(20, hotel.NoOfPr)

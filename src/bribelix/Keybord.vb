@@ -4,8 +4,6 @@ Namespace bribelix
 Public Class Keybord
     'Function zum Einlesen der Tastatur und durchsuchen nach Buchstaben und Zahlen.
     Shared Function getStringFromKeybord(ByVal e As System.Windows.Forms.Keys) As String
-        Dim isNumber As Boolean
-        isNumber = True   ' ist die eingetippte Taste in der folgenden Auflistung ausgeführt
         Select Case e
             Case Keys.D0, Keys.NumPad0 : Return "0"
             Case Keys.D1, Keys.NumPad1 : Return "1"

@@ -377,8 +377,8 @@ Namespace bribelix.LGTV.Channels
             Else
                 bw.Write(Me.tmp01)
                 bw.Write(Me.TransponderID)
-                Dim shhh As UInt16 = Me.Number Or &H4000
-                If Me.isRadio Then bw.Write(shhh) Else bw.Write(Me.Number) ' Radio
+                Dim RadioNumber As UInt16 = Me.Number Or &H4000
+                If Me.isRadio Then bw.Write(RadioNumber) Else bw.Write(Me.Number) ' Radio
                 ' The second number field is always saved as 0, whatever LG_ChaosNumber holds.
                 bw.Write(Convert.ToUInt16(0)) ' LG-Chaos
                 bw.Write(Me.TransponderID2)

@@ -25,7 +25,7 @@ Namespace bribelix.LGTV.Channels
             _LOF1 = readerBin.ReadUInt16
             _tmp4 = readerBin.ReadBytes(2)
             _LOF2 = readerBin.ReadUInt16
-            _tmp4 = readerBin.ReadBytes(6)
+            tmp5 = readerBin.ReadBytes(6)
 
             readerBin.Close()
             stream.Close()

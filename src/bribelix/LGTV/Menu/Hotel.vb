@@ -21,7 +21,7 @@ Namespace bribelix.LGTV.Menu
             _InputSourceChange = readerBin.ReadByte
             _MenuDisplay = readerBin.ReadByte
             _OSDDisplay = readerBin.ReadByte
-            _LGIROperatation = readerBin.ReadByte
+            _LGIROperation = readerBin.ReadByte
             _LocalKeyOperation = readerBin.ReadByte
             _MaxVolume = readerBin.ReadByte
             _DTVChannelUpdate = readerBin.ReadByte
@@ -70,7 +70,7 @@ Namespace bribelix.LGTV.Menu
         Public Property InputSourceChange As Byte
         Public Property MenuDisplay As Byte
         Public Property OSDDisplay As Byte
-        Public Property LGIROperatation As Byte
+        Public Property LGIROperation As Byte
         Public Property LocalKeyOperation As Byte
         Public Property MaxVolume As Byte
 
@@ -84,7 +84,7 @@ Namespace bribelix.LGTV.Menu
         ''' <summary>
         ''' Member values are hex: HDMI1 = &amp;H10 = 16, just after RGB = &amp;HF = 15.
         ''' </summary>
-        Public Enum eIOnputSource As Byte
+        Public Enum eInputSource As Byte
             Off = &H0
             DTV = &H2
             Radio = &H3
@@ -100,7 +100,7 @@ Namespace bribelix.LGTV.Menu
             Component = &HC
             RGB = &HF
         End Enum
-        Public Property InputSource As Hotel.eIOnputSource
+        Public Property InputSource As Hotel.eInputSource
         Public Property Programme As UInt16
         Public Property Volume As Byte
         Public Property AVSetting As Byte
@@ -159,7 +159,7 @@ Namespace bribelix.LGTV.Menu
             writerBin.Write(InputSourceChange)
             writerBin.Write(MenuDisplay)
             writerBin.Write(OSDDisplay)
-            writerBin.Write(LGIROperatation)
+            writerBin.Write(LGIROperation)
             writerBin.Write(LocalKeyOperation)
             writerBin.Write(MaxVolume)
             writerBin.Write(CType(DTVChannelUpdate, Byte))
