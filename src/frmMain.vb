@@ -595,7 +595,7 @@ Public Class frmMain
                                 ' With mask 00000101, byte 0x0D (00001101) matches because 0x0D
                                 ' And 0x05 = 0x05, but 0x09 gives 0x01 and is left out.
                                 Dim intBitFilter As Byte = Convert.ToByte(Me.txtBitFilter.Text, 2)
-                                If (Me.mytll_ReadSave.DVBS.Item(intCount).DataBlock(Convert.ToInt32(Me.nudByteOffset.Value)) And Convert.ToByte(Me.txtBitFilter.Text, 2)) = Convert.ToByte(Me.txtBitFilter.Text, 2) Then
+                                If (Me.mytll_ReadSave.DVBS.Item(intCount).DataBlock(Convert.ToInt32(Me.nudByteOffset.Value)) And intBitFilter) = intBitFilter Then
                                     If Me.optTV.Checked AndAlso chnl_DVBS.isRadio = False Then
                                         Me.lvwChannels.Items.Add(lstItem)
                                     ElseIf Me.optRadio.Checked AndAlso chnl_DVBS.isRadio Then
@@ -933,7 +933,6 @@ Public Class frmMain
                     Dim lvwItem As ListViewItem = Me.lvwChannels.SelectedItems(If(boolUp, intCount, Me.lvwChannels.SelectedItems.Count - intCount - 1))
                     Dim intSelection1 As Integer = lvwItem.Index
                     Dim chnl1 As bribelix.LGTV.Channels.Analog_Channel = DirectCast(lvwItem.Tag, bribelix.LGTV.Channels.Analog_Channel)
-                    Dim intIndex1 As Integer = Me.mytll_ReadSave.Analog.IndexOf(chnl1)
                     Dim intNumber1 As UInt16 = chnl1.Number
 
 
@@ -983,7 +982,6 @@ Public Class frmMain
                     Dim lvwItem As ListViewItem = Me.lvwChannels.SelectedItems(If(boolUp, intCount, Me.lvwChannels.SelectedItems.Count - intCount - 1))
                     Dim intSelection1 As Integer = lvwItem.Index
                     Dim chnl1 As bribelix.LGTV.Channels.DVBCT_Channel = DirectCast(lvwItem.Tag, bribelix.LGTV.Channels.DVBCT_Channel)
-                    Dim intIndex1 As Integer = Me.mytll_ReadSave.DVBCT.IndexOf(chnl1)
                     Dim intNumber1 As UInt16 = chnl1.Number
 
                     Dim intSelection2 As Integer = If(boolUp, intSelection1 - 1, intSelection1 + 1)
@@ -1020,7 +1018,6 @@ Public Class frmMain
                     Dim lvwItem As ListViewItem = Me.lvwChannels.SelectedItems(If(boolUp, intCount, Me.lvwChannels.SelectedItems.Count - intCount - 1))
                     Dim intSelection1 As Integer = lvwItem.Index
                     Dim chnl1 As bribelix.LGTV.Channels.DVBS_Channel = DirectCast(lvwItem.Tag, bribelix.LGTV.Channels.DVBS_Channel)
-                    Dim intIndex1 As Integer = Me.mytll_ReadSave.DVBS.IndexOf(chnl1)
                     Dim intNumber1 As UInt16 = chnl1.Number
 
                     Dim intSelection2 As Integer = If(boolUp, intSelection1 - 1, intSelection1 + 1)
